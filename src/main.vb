@@ -15,7 +15,7 @@ Public Class main
     Private osnovanieDano As Integer ' данная система счисления
     Public rFormatString As String
 
-    Dim AppPathForImage As String = Application.StartupPath & "\img\"
+    Dim AppPathForImage As String = IO.Path.Combine(Application.StartupPath, "img") & IO.Path.DirectorySeparatorChar
 
     'событие запуска формы
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
