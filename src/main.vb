@@ -316,6 +316,7 @@ Public Class main
             rFormatString = ListBox1.Items(ListBox1.SelectedIndex).ToString
         End If
         My.Forms.reshenie.ShowDialog()
+        My.Forms.reshenie.Dispose()
     End Sub
 
     '****************************************************
