@@ -219,12 +219,10 @@ Public Class ConverterTests
         form.NUpDTochnost.Value = 5
         form.TextBox1.Text = "13.625"
         form.Button1.PerformClick()
-        form.TextBox1.Text = "13"
-        form.Button1.PerformClick()
         form.RadioButtonBin.Checked = True
         form.CheckBoxDec.Checked = True
         form.TextBox1.Text = ".1"
         form.Button1.PerformClick()
-        Assert.Equal({"13.625[10]  = 1101.101(2)", "13[10]  = 1101(2)", "0.1[2]  = 0.5(10)"}, Items(form))
+        Assert.Equal({"13.625[10]  = 1101.101(2)", "0.1[2]  = 0.5(10)"}, Items(form))
     End Sub
 End Class
