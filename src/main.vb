@@ -542,7 +542,8 @@ Public Class main
         ' Double.ToString follows the current culture and may write a comma as the decimal
         ' separator. It is turned into "." because the rest of the code splits at "." and Val
         ' reads only a dot.
-        KanonicVid = Replace(Chislo.ToString, ",", ".", Compare:=Microsoft.VisualBasic.CompareMethod.Binary)
+        ' The fixed-point format writes no exponent, which that split would misread.
+        KanonicVid = Replace(Chislo.ToString("0." & StrDup(99, "#")), ",", ".", Compare:=Microsoft.VisualBasic.CompareMethod.Binary)
 
     End Function
 

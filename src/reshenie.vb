@@ -421,7 +421,7 @@ Public Class reshenie
         StResult(5) = Fix(c).ToString
         ' Mid from position 3 drops the leading two characters, so 0.5 gives ".5". A zero fraction
         ' prints as "0", leaving a bare ".", which Paint treats as no fraction.
-        StResult(6) = "." + Mid((c - Fix(c)).ToString, 3)
+        StResult(6) = "." + Mid((c - Fix(c)).ToString("0." & StrDup(99, "#")), 3)
 
     End Sub
     Private Sub ShowOtvet(ByVal st As String, ByRef x As Integer, ByRef y As Integer)

@@ -109,6 +109,13 @@ Public Class ConverterTests
         form.TextBox1.Text = "1011.1"
         form.Button1.PerformClick()
         Assert.Equal({"1011.1[2]  = 11.5(10)", "1011.1[2]  = 13.4(8)", "1011.1[2]  = B.8(16)"}, Items(form))
+
+        ' A value that Double writes with an exponent (6.103515625E-05) is still split at its point.
+        form.NUpDTochnost.Value = 5
+        form.TextBox1.Text = "0.00000000000001"
+        form.Button1.PerformClick()
+        Assert.Equal({"0.00000000000001[2]  = 0.00006103515625(10)", "0.00000000000001[2]  = .00002(8)",
+                      "0.00000000000001[2]  = .0004(16)"}, Items(form).Skip(3))
     End Sub
 
     <Fact>
@@ -174,6 +181,9 @@ Public Class ConverterTests
         form.TextBox1.Text = "1011.1"
         form.Button1.PerformClick()
         Assert.Equal({Nothing, "1011.1", "2", "13.4", "8", "11", ".5"}, OpenSolution(form, 1))
+        form.TextBox1.Text = "0.00000000000001"
+        form.Button1.PerformClick()
+        Assert.Equal(".00006103515625", OpenSolution(form, 2)(6))
     End Sub
 
     <Fact>
