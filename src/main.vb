@@ -677,7 +677,7 @@ Public Class main
     '******************************************************************
     Private Sub GrupBoxBytes_Enb()
 
-        Dim chislo As Long = 0
+        Dim chislo As Double = 0
         ' Only a whole decimal picks a register. 0..255 fits 1 byte, -32768..-1 or 256..32767
         ' needs 2, and the rest of the signed 32-bit range needs 4. Anything larger disables all
         ' three sizes and leaves TextBox2 unchanged.
@@ -772,6 +772,8 @@ Public Class main
     '******************************************************************
     Private Sub CheckBoxOtricatelnoe_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBoxOtricatelnoe.CheckedChanged, RadioButton4byte.CheckedChanged, RadioButton2byte.CheckedChanged, RadioButton1byte.CheckedChanged
         Dim chislo As Long
+        ' A value past the Long range has no register form, and TextBox2 stays unchanged.
+        If Val(TextBox1.Text) >= Long.MaxValue Then Exit Sub
         ' The sign box negates the typed value, since the input accepts no minus sign.
         If CheckBoxOtricatelnoe.Checked Then
             chislo = -1 * Val(TextBox1.Text)

@@ -206,7 +206,7 @@ Public Class ConverterTests
         Assert.True(form.RadioButton4byte.Checked)
         Assert.False(form.RadioButton2byte.Enabled)
         Assert.Equal("00000000000000010001000101110000", form.TextBox2.Text)
-        form.TextBox1.Text = "3000000000"
+        form.TextBox1.Text = "12345678901234567890"
         Assert.False(form.RadioButton4byte.Enabled Or form.RadioButton4byte.Checked)
         form.TextBox1.Text = "5.5"
         Assert.False(form.GroupBoxBytes.Enabled)
