@@ -685,7 +685,8 @@ Public Class main
             If Not (isDrobDigits(TextBox1.Text)) Then
                 GroupBoxBytes.Enabled = True
                 chislo = Val(TextBox1.Text)
-                If Val(TextBox1.Text) >= 0 And Val(TextBox1.Text) <= 255 Then 'RadioButton1byte
+                If CheckBoxOtricatelnoe.Checked Then chislo = -chislo
+                If chislo >= 0 And chislo <= 255 Then 'RadioButton1byte
                     RadioButton1byte.Enabled = True
                     ' Changing Checked raises CheckBoxOtricatelnoe_CheckedChanged, which rewrites
                     ' TextBox2. The assignment after it runs last.
@@ -694,7 +695,7 @@ Public Class main
                     RadioButton4byte.Enabled = True
                     TextBox2.Text = PredstavlenieDecChislaVMemory(chislo, 8)
                 End If
-                If Val(TextBox1.Text) < 0 And Val(TextBox1.Text) >= -32768 Or Val(TextBox1.Text) > 255 And Val(TextBox1.Text) <= 32767 Then 'radiobutton 2byte
+                If chislo < 0 And chislo >= -32768 Or chislo > 255 And chislo <= 32767 Then 'radiobutton 2byte
                     GroupBoxBytes.Enabled = True
                     RadioButton1byte.Enabled = False
                     RadioButton1byte.Checked = False
@@ -704,7 +705,7 @@ Public Class main
                     RadioButton4byte.Enabled = True
                     TextBox2.Text = PredstavlenieDecChislaVMemory(chislo, 16)
                 End If
-                If Val(TextBox1.Text) < -32768 And Val(TextBox1.Text) >= -2147483648 Or Val(TextBox1.Text) > 32767 And Val(TextBox1.Text) <= 2147483647 Then 'radiobutton 4byte
+                If chislo < -32768 And chislo >= -2147483648 Or chislo > 32767 And chislo <= 2147483647 Then 'radiobutton 4byte
                     GroupBoxBytes.Enabled = True
                     RadioButton1byte.Enabled = False
                     RadioButton1byte.Checked = False
@@ -714,7 +715,7 @@ Public Class main
                     RadioButton4byte.Checked = True
                     TextBox2.Text = PredstavlenieDecChislaVMemory(chislo, 32)
                 End If
-                If Val(TextBox1.Text) < -2147483648 Or Val(TextBox1.Text) > 2147483647 Then 'overage
+                If chislo < -2147483648 Or chislo > 2147483647 Then 'overage
                     GroupBoxBytes.Enabled = True
                     RadioButton1byte.Enabled = False
                     RadioButton1byte.Checked = False
@@ -774,6 +775,8 @@ Public Class main
         Dim chislo As Long
         ' A value past the Long range has no register form, and TextBox2 stays unchanged.
         If Val(TextBox1.Text) >= Long.MaxValue Then Exit Sub
+        ' Ticking the sign box picks the register size again for the signed value.
+        If sender Is CheckBoxOtricatelnoe Then GrupBoxBytes_Enb()
         ' The sign box negates the typed value, since the input accepts no minus sign.
         If CheckBoxOtricatelnoe.Checked Then
             chislo = -1 * Val(TextBox1.Text)

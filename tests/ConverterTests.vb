@@ -197,6 +197,15 @@ Public Class ConverterTests
         Assert.Equal("0000000100101100", form.TextBox2.Text)
         form.CheckBoxOtricatelnoe.Checked = True
         Assert.Equal("1111111011010100", form.TextBox2.Text)
+        ' Typed while the sign box is ticked, the number is negative too, and -200 needs 2 bytes.
+        form.TextBox1.Text = "200"
+        Assert.True(form.RadioButton2byte.Checked)
+        Assert.Equal("1111111100111000", form.TextBox2.Text)
+        ' The sign box picks the size again: 200 fits 1 byte, -200 does not.
+        form.CheckBoxOtricatelnoe.Checked = False
+        Assert.True(form.RadioButton1byte.Checked)
+        form.CheckBoxOtricatelnoe.Checked = True
+        Assert.Equal("1111111100111000", form.TextBox2.Text)
     End Sub
 
     <Fact>
