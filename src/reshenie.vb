@@ -93,7 +93,11 @@ Public Class reshenie
             End If
         End If
 
+        ' The previous paint's bitmap and this paint's graphics are released, so repaints hold no
+        ' more than one bitmap.
+        If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
         PictureBox1.Image = newbmp
+        g.Dispose()
         PictureBox1.SetBounds(0, 0, newbmp.Width, newbmp.Height)
     End Sub
 
