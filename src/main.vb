@@ -310,13 +310,13 @@ Public Class main
     '*** событие с вызовом текст-решения
     '****************************************************
     Private Sub ListBox1_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListBox1.MouseDoubleClick
-        ' With no selection SelectedItem is Nothing, which VB compares equal to "", so
-        ' rFormatString keeps its previous value. The dialog opens anyway.
+        ' With no selection SelectedItem is Nothing, which VB compares equal to "", so the dialog,
+        ' which has nothing to solve, does not open.
         If ListBox1.SelectedItem <> "" Then
             rFormatString = ListBox1.Items(ListBox1.SelectedIndex).ToString
+            My.Forms.reshenie.ShowDialog()
+            My.Forms.reshenie.Dispose()
         End If
-        My.Forms.reshenie.ShowDialog()
-        My.Forms.reshenie.Dispose()
     End Sub
 
     '****************************************************

@@ -172,6 +172,11 @@ Public Class ConverterTests
     <Fact>
     Public Sub SolutionDialogComputesThePiecesOfTheResult()
         Dim form = NewMain()
+        ' With nothing selected there is nothing to solve, and the dialog does not open.
+        Dim opened = False
+        AddHandler WindowsApplication1.My.MyProject.Forms.reshenie.Load, Sub() opened = True
+        Raise(form.ListBox1, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 10, 10, 0))
+        Assert.False(opened)
         form.TextBox1.Text = "13.625"
         form.Button1.PerformClick()
         Assert.Equal({Nothing, "13.625", "10", "1101.10", "2", "13", ".625"}, OpenSolution(form, 0))
