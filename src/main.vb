@@ -225,8 +225,8 @@ Public Class main
     '****************************************************
     Private Sub ListBox1_DrawItem(sender As Object, e As System.Windows.Forms.DrawItemEventArgs) Handles ListBox1.DrawItem
         'Создадим шрифт
-        Dim myFont As Font = New Font("Tahoma", 11)
-        Dim myFont_sub As Font = New Font("Tahoma", 8)
+        Static myFont As Font = New Font("Tahoma", 11)
+        Static myFont_sub As Font = New Font("Tahoma", 8)
         e.DrawBackground()
         ' An empty owner-drawn list calls this with Index -1, and only the background is drawn.
         If e.Index < 0 Then Exit Sub
@@ -294,14 +294,15 @@ Public Class main
 
         Next
 
-        ' The image is read from img next to the executable on every draw. Image.FromFile throws
-        ' if the file is missing.
+        ' The image is read from img next to the executable on every draw and released after it.
+        ' Image.FromFile throws if the file is missing.
         img = Image.FromFile(AppPathForImage + "window_edit.png")
         posX = Int(e.Bounds.X + 2)
         YY = Int(e.Bounds.Y + 4)
 
 
         e.Graphics.DrawImage(img, posX, YY, 16, 16)
+        img.Dispose()
 
         e.DrawFocusRectangle()
     End Sub

@@ -241,9 +241,12 @@ Public Class reshenie
         Loop
         ' Arrow from the last remainder back to the start, where the arrowhead points up. For 13
         ' to base 2 the remainders 1, 0, 1 and final quotient 1 read upward as 1101.
-        g.DrawLine(myPenB, xtr_end1, ytr_end2, shag, ytr1)
-        g.DrawLine(myPenB, xtr_end1, ytr_end2, xtr_end1 + 30, ytr_end2)
-        g.DrawLine(myPenB, xtr_end1 + 30, ytr_end2, xtr_end1 + 50, ytr_end2 - 40)
+        ' With no division step (x never moved) there is no remainder to draw it from.
+        If x <> shag Then
+            g.DrawLine(myPenB, xtr_end1, ytr_end2, shag, ytr1)
+            g.DrawLine(myPenB, xtr_end1, ytr_end2, xtr_end1 + 30, ytr_end2)
+            g.DrawLine(myPenB, xtr_end1 + 30, ytr_end2, xtr_end1 + 50, ytr_end2 - 40)
+        End If
         g.DrawString(a.ToString, myFont1, myBrush(1), x, y)
         If a > 9 Then g.DrawString(main.Cifra(a).ToString, myFont1, myBrush(4), x + 20, y + d.Height - 10)
     End Sub
