@@ -136,6 +136,13 @@ Public Class main
         ' for the Substring split.
         If Chislo.IndexOf(".") = 0 Then Chislo = "0" & Chislo
 
+        ' Every target but Dec divides the whole part out as a Long, so a number past that range is
+        ' refused for them.
+        If Val(KanonicVid(Chislo, osnovanieDano)) >= Long.MaxValue And (CheckBoxBin.Checked Or CheckBoxOct.Checked Or CheckBoxHex.Checked Or CheckBoxProisvol.Checked) Then
+            MsgBox("Ошибка! Число слишком велико для перевода")
+            Exit Sub
+        End If
+
         ' если установлен переключетель Dec
         If RadioButtonDec.Checked And Not (CheckBoxOsnRavno.Checked) Then PerevodDesChisla(Chislo, "all", "all")
 

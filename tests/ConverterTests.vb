@@ -54,6 +54,21 @@ Public Class ConverterTests
         Return CType(GetType(WindowsApplication1.reshenie).GetField("StResult", Flags).GetValue(dialog), String()).Clone()
     End Function
 
+    ' Clicks the button and closes the message box that it shows; returns whether one was shown.
+    Private Shared Function ClickShowsMessage(button As Button) As Boolean
+        Dim shown = False
+        Using timer As New Timer With {.Interval = 100}
+            AddHandler timer.Tick, Sub()
+                                       For Each open As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                           If Not TypeOf open Is WindowsApplication1.main Then shown = True : open.Close()
+                                       Next
+                                   End Sub
+            timer.Start()
+            button.PerformClick()
+        End Using
+        Return shown
+    End Function
+
     <Fact>
     Public Sub StartMakesMainFormWithDigitButtons()
         WindowsApplication1.My.MyProject.Forms.main = Nothing
@@ -128,6 +143,10 @@ Public Class ConverterTests
         form.TextBox1.Text = "Z"
         form.Button1.PerformClick()
         Assert.Equal({"Z[36]  = 35(10)", "Z[36]  = 100011(2)"}, Items(form))
+        ' Past the Long range the number is refused with a message instead of failing.
+        form.TextBox1.Text = "ZZZZZZZZZZZZZZ"
+        Assert.True(ClickShowsMessage(form.Button1))
+        Assert.Equal(2, form.ListBox1.Items.Count)
     End Sub
 
     <Fact>
