@@ -28,7 +28,7 @@ Partial Class main
         Me.NUpDDano = New System.Windows.Forms.NumericUpDown()
         Me.CheckBoxOsnRavno = New System.Windows.Forms.CheckBox()
         Me.GroupBoxOsDanoFix = New System.Windows.Forms.GroupBox()
-        Me.RadioButtonHec = New System.Windows.Forms.RadioButton()
+        Me.RadioButtonHex = New System.Windows.Forms.RadioButton()
         Me.RadioButtonOct = New System.Windows.Forms.RadioButton()
         Me.RadioButtonBin = New System.Windows.Forms.RadioButton()
         Me.RadioButtonDec = New System.Windows.Forms.RadioButton()
@@ -125,7 +125,7 @@ Partial Class main
         '
         'GroupBoxOsDanoFix
         '
-        Me.GroupBoxOsDanoFix.Controls.Add(Me.RadioButtonHec)
+        Me.GroupBoxOsDanoFix.Controls.Add(Me.RadioButtonHex)
         Me.GroupBoxOsDanoFix.Controls.Add(Me.RadioButtonOct)
         Me.GroupBoxOsDanoFix.Controls.Add(Me.RadioButtonBin)
         Me.GroupBoxOsDanoFix.Controls.Add(Me.RadioButtonDec)
@@ -138,17 +138,17 @@ Partial Class main
         Me.GroupBoxOsDanoFix.Tag = "10"
         Me.GroupBoxOsDanoFix.Text = "Исходная система счисления"
         '
-        'RadioButtonHec
+        'RadioButtonHex
         '
-        Me.RadioButtonHec.AutoSize = True
-        Me.RadioButtonHec.Location = New System.Drawing.Point(137, 19)
-        Me.RadioButtonHec.Name = "RadioButtonHec"
-        Me.RadioButtonHec.Size = New System.Drawing.Size(47, 19)
-        Me.RadioButtonHec.TabIndex = 3
-        Me.RadioButtonHec.TabStop = True
-        Me.RadioButtonHec.Tag = "16"
-        Me.RadioButtonHec.Text = "Hex"
-        Me.RadioButtonHec.UseVisualStyleBackColor = True
+        Me.RadioButtonHex.AutoSize = True
+        Me.RadioButtonHex.Location = New System.Drawing.Point(137, 19)
+        Me.RadioButtonHex.Name = "RadioButtonHex"
+        Me.RadioButtonHex.Size = New System.Drawing.Size(47, 19)
+        Me.RadioButtonHex.TabIndex = 3
+        Me.RadioButtonHex.TabStop = True
+        Me.RadioButtonHex.Tag = "16"
+        Me.RadioButtonHex.Text = "Hex"
+        Me.RadioButtonHex.UseVisualStyleBackColor = True
         '
         'RadioButtonOct
         '
@@ -580,7 +580,7 @@ Partial Class main
     Friend WithEvents GroupBoxCifra As System.Windows.Forms.GroupBox
     Friend WithEvents NUpDNaiti As System.Windows.Forms.NumericUpDown
     Friend WithEvents RadioButtonOct As System.Windows.Forms.RadioButton
-    Friend WithEvents RadioButtonHec As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonHex As System.Windows.Forms.RadioButton
     Friend WithEvents NUpDDano As System.Windows.Forms.NumericUpDown
     Friend WithEvents CheckBoxOsnRavno As System.Windows.Forms.CheckBox
     Friend WithEvents GroupBoxOsDanoPr As System.Windows.Forms.GroupBox

@@ -147,7 +147,7 @@ Public Class main
         If RadioButtonDec.Checked And Not (CheckBoxOsnRavno.Checked) Then PerevodDesChisla(Chislo, "all", "all")
 
         ' если установлен переключетель Bin, Oct или Hex
-        If RadioButtonBin.Checked Or RadioButtonOct.Checked Or RadioButtonHec.Checked Or CheckBoxOsnRavno.Checked Then
+        If RadioButtonBin.Checked Or RadioButtonOct.Checked Or RadioButtonHex.Checked Or CheckBoxOsnRavno.Checked Then
 
             If CheckBoxDec.Checked Then 'если выбран Dec
                 PerevodNeDesChisla(Chislo, "no") 'перевод числа в канонические вид
@@ -337,7 +337,7 @@ Public Class main
             If RadioButtonDec.Checked Then getOsnovanieRavno = 10
             If RadioButtonBin.Checked Then getOsnovanieRavno = 2
             If RadioButtonOct.Checked Then getOsnovanieRavno = 8
-            If RadioButtonHec.Checked Then getOsnovanieRavno = 16
+            If RadioButtonHex.Checked Then getOsnovanieRavno = 16
         Else
             getOsnovanieRavno = Val(NUpDDano.Value)
         End If
@@ -405,7 +405,7 @@ Public Class main
                 .Text = Cifra(i)
                 .Width = 30
                 .Height = 22
-                ' Only digits below osnovanie start enabled. btEbabled later updates them by name.
+                ' Only digits below osnovanie start enabled. btEnabled later updates them by name.
                 If i < osnovanie Then .Enabled = True
             End With
         Next
@@ -414,7 +414,7 @@ Public Class main
     '******************************************************************
     '*** Динамически определение активности кнопок цифр, checkbox и numericupdown
     '******************************************************************
-    Private Sub btEbabled(sender As Object, e As System.EventArgs) Handles RadioButtonHec.CheckedChanged, RadioButtonOct.CheckedChanged, RadioButtonBin.CheckedChanged, CheckBoxOsnRavno.CheckedChanged, RadioButtonDec.CheckedChanged, NUpDDano.ValueChanged
+    Private Sub btEnabled(sender As Object, e As System.EventArgs) Handles RadioButtonHex.CheckedChanged, RadioButtonOct.CheckedChanged, RadioButtonBin.CheckedChanged, CheckBoxOsnRavno.CheckedChanged, RadioButtonDec.CheckedChanged, NUpDDano.ValueChanged
         'расчет следующей системы счисления чтоьы не доходить до недопустимых систем
         Dim osnovanieRavno As Integer = getOsnovanieRavno()
         ' Text not valid in the new base is cleared, not trimmed.

@@ -168,7 +168,7 @@ Public Class ConverterTests
         Raise(form.TextBox1, "OnKeyPress", key)
         Assert.Equal(ChrW(0), key.KeyChar)
 
-        form.RadioButtonHec.Checked = True
+        form.RadioButtonHex.Checked = True
         key = New KeyPressEventArgs("f"c)
         Raise(form.TextBox1, "OnKeyPress", key)
         Assert.Equal("F"c, key.KeyChar)
