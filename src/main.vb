@@ -6,7 +6,7 @@ Public Class main
     Private Chislo As String = "" 'число
     Public Tochnost As Integer 'точность
     ''' <summary>
-    ''' Indexes 0 to 36. Form1_Load fills 0 to 35 with the digits of base 36.
+    ''' Indexes 0 to 36. main_Load fills 0 to 35 with the digits of base 36.
     ''' </summary>
     Public Cifra(36) As String 'цифры
     Private result As String 'результат
@@ -18,7 +18,7 @@ Public Class main
     Dim AppPathForImage As String = IO.Path.Combine(Application.StartupPath, "img") & IO.Path.DirectorySeparatorChar
 
     'событие запуска формы
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Integer
         For i = 0 To 35
             ' Digits 10 to 35 map to letters: Chr(55 + 10) is "A" and Chr(55 + 35) is "Z".

@@ -28,7 +28,7 @@ Public Class reshenie
     Dim x As Integer = 10
     Dim y As Integer = 10
 
-    Private Sub Form2_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
+    Private Sub reshenie_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         ' Everything is drawn onto a fixed 1000 x 1200 bitmap and clipped there. The PictureBox
         ' takes the bitmap's size and the form scrolls.
         Dim newbmp As New Bitmap(1000, 1200)

@@ -8,7 +8,7 @@
 Public Class ConverterTests
     Private Const Flags As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
 
-    ' A new default instance of the main form, shown so that Form1_Load builds the digit buttons.
+    ' A new default instance of the main form, shown so that main_Load builds the digit buttons.
     ' Under the test host Application.StartupPath is the host's folder, so the list's image path
     ' is pointed at the program's own folder, keeping the rest of the path as the program built it.
     Private Shared Function NewMain() As WindowsApplication1.main
