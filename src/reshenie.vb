@@ -351,7 +351,7 @@ Public Class reshenie
     Private Sub Reshenie3(ByVal st As String, ByVal osnovanie As Integer, ByRef x As Integer, ByRef y As Integer, ByRef StResult() As String)
         'st - Тут обрабатыаем часть в скобках (часть числа в любой сис счисления)
 
-        Dim factorial As Integer
+        Dim znachenieCifri As Integer
         Dim j As Integer = 0
         Dim i As Integer = 0
         Dim d2 As Integer
@@ -386,11 +386,11 @@ Public Class reshenie
                 ' osnovanie - числовская основа системы, на которой 
                 ' расчитываем цифру из полученной строки 
                 If myTextB.ToUpper = main.Cifra(d2) Then
-                    factorial = d2
+                    znachenieCifri = d2
                 End If
                 d2 = d2 + 1
             Loop
-            c = c + osnovanie ^ (len_st - j) * factorial
+            c = c + osnovanie ^ (len_st - j) * znachenieCifri
             If j = 1 Then
                 bd = g.MeasureString(st, myFont1)
                 g.DrawString(st, myFont1, myBrush(0), x, y)
@@ -398,14 +398,14 @@ Public Class reshenie
                 g.DrawString("=", myFont1, myBrush(0), x + Len(st) * f.Width + 5, y)
                 x = CInt(x + f.Width * Len(st + osnovanie.ToString + "="))
             End If
-            g.DrawString(factorial.ToString, myFont3, myBrush(0), x, y - 3)
+            g.DrawString(znachenieCifri.ToString, myFont3, myBrush(0), x, y - 3)
             If j > 1 Then
                 g.DrawString("+", myFont1, myBrush(0), x - 2 * f.Width, y)
             End If
-            g.DrawString(" x ", myFont2, myBrush(2), x + Len(factorial.ToString) * f.Width + 6, y + 2)
-            g.DrawString(osnovanie.ToString, myFont1, myBrush(1), x + (Len(factorial.ToString) + 2) * f.Width, y)
-            g.DrawString((len_st - j).ToString, myFont2, myBrush(2), x + (Len(factorial.ToString) + 2 + Len(osnovanie.ToString)) * f.Width, y - 5)
-            x = CInt(x + (Len(factorial.ToString) + 4 + Len(osnovanie.ToString) + Len((len_st - j).ToString)) * f.Width)
+            g.DrawString(" x ", myFont2, myBrush(2), x + Len(znachenieCifri.ToString) * f.Width + 6, y + 2)
+            g.DrawString(osnovanie.ToString, myFont1, myBrush(1), x + (Len(znachenieCifri.ToString) + 2) * f.Width, y)
+            g.DrawString((len_st - j).ToString, myFont2, myBrush(2), x + (Len(znachenieCifri.ToString) + 2 + Len(osnovanie.ToString)) * f.Width, y - 5)
+            x = CInt(x + (Len(znachenieCifri.ToString) + 4 + Len(osnovanie.ToString) + Len((len_st - j).ToString)) * f.Width)
 
             If j = Len(myTextA) Then
                 x = CInt(x - 4 * f.Width) 'определяем координату старта для последнего знака
