@@ -242,7 +242,7 @@ Public Class main
 
         'рисование изображение редактирования
         Dim img As Image
-        Dim nomst1 As Integer = 0, nomst2 As Integer = 0, nomst3 As Integer = 0, nomst4 As Integer = 0, nomst5 As Integer = 0
+        Dim posOpenBracket As Integer = 0, posCloseBracket As Integer = 0, posOpenParen As Integer = 0, posCloseParen As Integer = 0, posEquals As Integer = 0
         Dim size, size2 As New SizeF
         Dim posX, XX, YY, length, nomer As Integer
         Dim letra As String
@@ -252,19 +252,19 @@ Public Class main
 
         For k = 0 To ListBox1.Items(e.Index).ToString.Length - 1
             If (ListBox1.Items(e.Index).ToString.Substring(k, 1) = "[") Then
-                nomst1 = k
+                posOpenBracket = k
             End If
             If (ListBox1.Items(e.Index).ToString.Substring(k, 1) = "]") Then
-                nomst2 = k
+                posCloseBracket = k
             End If
             If (ListBox1.Items(e.Index).ToString.Substring(k, 1) = "(") Then
-                nomst3 = k
+                posOpenParen = k
             End If
             If (ListBox1.Items(e.Index).ToString.Substring(k, 1) = ")") Then
-                nomst4 = k
+                posCloseParen = k
             End If
             If (ListBox1.Items(e.Index).ToString.Substring(k, 1) = "=") Then
-                nomst5 = k
+                posEquals = k
             End If
         Next
         For k = 0 To ListBox1.Items(e.Index).ToString.Length - 1
@@ -272,10 +272,10 @@ Public Class main
 
             size = e.Graphics.MeasureString(ListBox1.Items(e.Index).ToString.Substring(k, 1), myFont)
             'основное число
-            If k <> nomst5 Then
+            If k <> posEquals Then
                 ' Characters before "(" and outside "[...]" are the main text, in the large black
                 ' font. The brackets and parentheses themselves are never drawn.
-                If (k < nomst3 And (k < nomst1 Or k > nomst2)) Then
+                If (k < posOpenParen And (k < posOpenBracket Or k > posCloseBracket)) Then
                     ' Each glyph is shifted left 2.5 pixels per index, offsetting the padding
                     ' MeasureString includes. It starts 20 pixels in to clear the 16-pixel edit
                     ' icon.
@@ -283,7 +283,7 @@ Public Class main
                     size2.Width = size2.Width + size.Width
 
                 End If
-                If ((k > nomst3 And k < nomst4) Or k > (nomst1) And k < nomst2) Then
+                If ((k > posOpenParen And k < posCloseParen) Or k > (posOpenBracket) And k < posCloseBracket) Then
                     ' Base digits inside "[...]" or "(...)" use the small blue font 10 pixels
                     ' lower and advance by half a glyph width.
                     e.Graphics.DrawString(ListBox1.Items(e.Index).ToString.Substring(k, 1), myFont_sub, myColorList(1), e.Bounds.X + size2.Width - 2.5 * (k - 1) + 20, e.Bounds.Y + 10)
@@ -295,7 +295,7 @@ Public Class main
             End If
 
 
-            If (k = nomst4) Then
+            If (k = posCloseParen) Then
                 length = size2.Width
             End If
 

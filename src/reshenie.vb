@@ -433,13 +433,13 @@ Public Class reshenie
     End Sub
     Private Sub ShowOtvet(ByVal st As String, ByRef x As Integer, ByRef y As Integer)
         ' st - выражение которое нужно разбирать с основанием счисл основание в скобках
-        Dim mystart As Integer = 0
-        Dim myend As Integer
+        Dim posCloseBracket As Integer = 0
+        Dim posOpenBracket As Integer
 
-        Dim myError As Integer = 0
-        Dim myerror2 As Integer = 0
-        myend = 0
-        Dim myend2 As Integer = 0
+        Dim posOpenParen As Integer = 0
+        Dim posCloseParen As Integer = 0
+        posOpenBracket = 0
+        Dim posEquals As Integer = 0
 
         Dim myBrush() As Brush
         myBrush = New Brush() _
@@ -453,24 +453,24 @@ Public Class reshenie
 
         ' If a delimiter repeats, the last position wins.
         For i As Integer = 0 To st.Length - 1
-            If st.Substring(i, 1) = "[" Then myend = i
-            If st.Substring(i, 1) = "]" Then mystart = i
-            If st.Substring(i, 1) = "(" Then myError = i
-            If st.Substring(i, 1) = ")" Then myerror2 = i
-            If st.Substring(i, 1) = "=" Then myend2 = i
+            If st.Substring(i, 1) = "[" Then posOpenBracket = i
+            If st.Substring(i, 1) = "]" Then posCloseBracket = i
+            If st.Substring(i, 1) = "(" Then posOpenParen = i
+            If st.Substring(i, 1) = ")" Then posCloseParen = i
+            If st.Substring(i, 1) = "=" Then posEquals = i
         Next
         ' Characters before "(" and outside [] are drawn large and black, the bases inside [] and
         ' () small, blue and 10 pixels lower, and "=" red. The brackets and parentheses fall in
         ' neither range and are not drawn.
         For i As Integer = 0 To st.Length - 1 Step 1
             bd = g.MeasureString(st.Substring(i, 1), myFont1)
-            If i <> myend2 Then
-                If i < myError And (i < myend Or i > mystart) Then
+            If i <> posEquals Then
+                If i < posOpenParen And (i < posOpenBracket Or i > posCloseBracket) Then
                     g.DrawString(st.Substring(i, 1), myFont1, myBrush(0), x + myd.Width - 2.5 * i + 20, y)
                     myd.Width = myd.Width + bd.Width
                 End If
 
-                If i > myError And i < myerror2 Or i > myend And i < mystart Then
+                If i > posOpenParen And i < posCloseParen Or i > posOpenBracket And i < posCloseBracket Then
                     g.DrawString(st.Substring(i, 1), myFont2, myBrush(1), x + myd.Width - 2.5 * (i - 1) + 20, y + 10)
                     myd.Width = myd.Width + bd.Width / 2
                 End If
