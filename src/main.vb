@@ -372,38 +372,38 @@ Public Class main
     Private Sub btload(ByVal osnovanie As Integer)
         Dim i As Integer = 0
         Dim bthw As Integer = 30
-        Dim btsmesheniex As Integer = 20
-        Dim btsmesheniey1 As Byte = 5
+        Dim btsmesheniey As Integer = 20
+        Dim btsmesheniex As Byte = 5
         Dim btsmesheniey2 As Byte = 5
         Dim knumber As Byte = 6
         Dim max_cifr As Integer = 36
         Dim bt As Button
-        Dim cifri As Integer
-        Dim shet_cifri As Integer
+        Dim bty As Integer
+        Dim btx As Integer
         ' Creates the 36 digit buttons "bt0".."bt35", six per row, 35 pixels apart across and 25
         ' down. With the 316-pixel group the first column sits at 316 - 6 * 35 = 106.
-        shet_cifri = GroupBoxCifra.Width - knumber * (bthw + btsmesheniey1)
-        cifri = 15
+        btx = GroupBoxCifra.Width - knumber * (bthw + btsmesheniex)
+        bty = 15
         For i = 0 To max_cifr - 1
             bt = New Button()
             GroupBoxCifra.Controls.Add(bt)
             AddHandler bt.Click, AddressOf bt_click 'присвоили событие кнопок готовой функций bt_click
             With bt
                 .Name = "bt" & i.ToString 'имя кнопок цифр в системе счисления
-                .Location = New Point(shet_cifri, cifri) 'координаты
+                .Location = New Point(btx, bty) 'координаты
                 .Enabled = False
                 .Tag = i
 
                 ' The position was set before this update, so the new row starts with the next
                 ' button.
                 If (i Mod knumber = (knumber - 1)) Then
-                    shet_cifri = GroupBoxCifra.Width - knumber * (bthw + btsmesheniey1)
-                    cifri = cifri + btsmesheniex + btsmesheniey2
+                    btx = GroupBoxCifra.Width - knumber * (bthw + btsmesheniex)
+                    bty = bty + btsmesheniey + btsmesheniey2
                 Else
-                    shet_cifri = shet_cifri + (bthw + btsmesheniey1)
+                    btx = btx + (bthw + btsmesheniex)
                 End If
                 .Text = Cifra(i)
-                .Width = 30
+                .Width = bthw
                 .Height = 22
                 ' Only digits below osnovanie start enabled. btEnabled later updates them by name.
                 If i < osnovanie Then .Enabled = True
