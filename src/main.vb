@@ -244,11 +244,6 @@ Public Class main
         Dim img As Image
         Dim posOpenBracket As Integer = 0, posCloseBracket As Integer = 0, posOpenParen As Integer = 0, posCloseParen As Integer = 0, posEquals As Integer = 0
         Dim size, size2 As New SizeF
-        Dim posX, XX, YY, length, nomer As Integer
-        Dim letra As String
-
-
-        XX = ListBox1.Location.Y + 10
 
         For k = 0 To ListBox1.Items(e.Index).ToString.Length - 1
             If (ListBox1.Items(e.Index).ToString.Substring(k, 1) = "[") Then
@@ -295,20 +290,12 @@ Public Class main
             End If
 
 
-            If (k = posCloseParen) Then
-                length = size2.Width
-            End If
-
         Next
 
         ' The image is read from img next to the executable on every draw and released after it.
         ' Image.FromFile throws if the file is missing.
         img = Image.FromFile(AppPathForImage + "window_edit.png")
-        posX = Int(e.Bounds.X + 2)
-        YY = Int(e.Bounds.Y + 4)
-
-
-        e.Graphics.DrawImage(img, posX, YY, 16, 16)
+        e.Graphics.DrawImage(img, e.Bounds.X + 2, e.Bounds.Y + 4, 16, 16)
         img.Dispose()
 
         e.DrawFocusRectangle()
