@@ -33,7 +33,6 @@ Public Class main
     '**************************************************************
     Private Function ProverkaChisla(ByVal x As String, ByVal osnovanie As Integer) As Boolean
         Dim PravilnoeChislo As Boolean = True
-        Dim naidenaCifra As Boolean = False
         Dim nomDigit As Integer = 0
         Dim k As Integer = 0
         Dim str As String = ""
@@ -46,7 +45,6 @@ Public Class main
                 k = 0
                 Do While (k < osnovanie)
                     If str.ToUpper = Cifra(k) Then
-                        naidenaCifra = True
                         nomDigit += 1
                     End If
                     k += 1
@@ -67,7 +65,6 @@ Public Class main
     Private Function ProverkaCifri(ByVal x As String, ByVal osnovanie As Integer) As Boolean
         Dim dannayaCifra As Boolean = False
         Dim k As Integer = 0
-        k = 0
         Do While (k < osnovanie)
             If x.ToUpper = Cifra(k) Then
                 dannayaCifra = True
@@ -99,7 +96,6 @@ Public Class main
         Dim st As String
         Dim i As Integer
         Dim flag As Boolean
-        st = ""
         st = ""
         i = 0
         flag = 0
@@ -197,9 +193,8 @@ Public Class main
             End If
         End If
         If e.KeyChar <> "" Then
-            Dim q As String = e.KeyChar
             ' Kept in upper case so the text matches Cifra directly.
-            e.KeyChar = CChar(q.ToUpper)
+            e.KeyChar = Char.ToUpper(e.KeyChar)
         End If
     End Sub
     
