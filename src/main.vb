@@ -558,49 +558,38 @@ Public Class main
             ' The substring keeps its leading dot, so Val reads ".625" as 0.625.
             ChisloPerDrobi = Val(Chislo.Substring(Chislo.IndexOf("."), Len(Chislo) - Chislo.IndexOf(".")))
         End If
-        Dim CHIS As Long
-        Dim CHISdrobi As Double
-        CHIS = ChisloPer
-        CHISdrobi = ChisloPerDrobi
         ' Every branch writes the shared fields result, resultDrobi and osnovanie. With comp =
         ' "all" only the last checked target remains in them, so Button1_Click passes a single
         ' target name when it reads the value afterwards.
         If CheckBoxBin.Checked And (comp = "bin" Or comp = "all") Then
-            CHIS = ChisloPer
-            CHISdrobi = ChisloPerDrobi
             osnovanie = 2
-            result = Perevod(CHIS, osnovanie)
+            result = Perevod(ChisloPer, osnovanie)
             ' With precision 2, 0.3 in base 2 gives 0 then 1, so ".01".
-            resultDrobi = PerevodDrobi(CHISdrobi, osnovanie, Tochnost - 1)
+            resultDrobi = PerevodDrobi(ChisloPerDrobi, osnovanie, Tochnost - 1)
             CheName = Convert.ToString(osnovanie)
             OsnName = Convert.ToString(osnovanieDano)
             If showinlist = "all" Or showinlist = "bin" Then AddToList(OsnName, Chislo, CheName, result, resultDrobi)
         End If
         If CheckBoxOct.Checked And (comp = "oct" Or comp = "all") Then
-            CHIS = ChisloPer
-            CHISdrobi = ChisloPerDrobi
             osnovanie = 8
-            result = Perevod(CHIS, osnovanie)
-            resultDrobi = PerevodDrobi(CHISdrobi, osnovanie, Tochnost - 1)
+            result = Perevod(ChisloPer, osnovanie)
+            resultDrobi = PerevodDrobi(ChisloPerDrobi, osnovanie, Tochnost - 1)
             CheName = Convert.ToString(osnovanie)
             OsnName = Convert.ToString(osnovanieDano)
             If showinlist = "all" Or showinlist = "oct" Then AddToList(OsnName, Chislo, CheName, result, resultDrobi)
         End If
         If CheckBoxHex.Checked And (comp = "hex" Or comp = "all") Then
-            CHIS = ChisloPer
-            CHISdrobi = ChisloPerDrobi
             osnovanie = 16
-            result = Perevod(CHIS, osnovanie)
-            resultDrobi = PerevodDrobi(CHISdrobi, osnovanie, Tochnost - 1)
+            result = Perevod(ChisloPer, osnovanie)
+            resultDrobi = PerevodDrobi(ChisloPerDrobi, osnovanie, Tochnost - 1)
             CheName = Convert.ToString(osnovanie)
             OsnName = Convert.ToString(osnovanieDano)
             If showinlist = "all" Or showinlist = "hex" Then AddToList(OsnName, Chislo, CheName, result, resultDrobi)
         End If
         If CheckBoxProisvol.Checked And (comp = "random" Or comp = "all") Then
-            CHIS = ChisloPer
             osnovanie = Val(NUpDNaiti.Value)
-            result = Perevod(CHIS, osnovanie)
-            resultDrobi = PerevodDrobi(CHISdrobi, osnovanie, Tochnost - 1)
+            result = Perevod(ChisloPer, osnovanie)
+            resultDrobi = PerevodDrobi(ChisloPerDrobi, osnovanie, Tochnost - 1)
             CheName = Convert.ToString(osnovanie)
             OsnName = Convert.ToString(osnovanieDano)
             If showinlist = "all" Or showinlist = "random" Then AddToList(OsnName, Chislo, CheName, result, resultDrobi)
