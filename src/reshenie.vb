@@ -441,15 +441,7 @@ Public Class reshenie
         posOpenBracket = 0
         Dim posEquals As Integer = 0
 
-        Dim myBrush() As Brush
-        myBrush = New Brush() _
-      {Brushes.Black, Brushes.Blue, Brushes.Red, _
-         Brushes.Pink, Brushes.Green, Brushes.Brown, _
-         Brushes.Orange}
-
         Dim bd, myd As SizeF
-        myd = New SizeF
-        bd = New SizeF
 
         ' If a delimiter repeats, the last position wins.
         For i As Integer = 0 To st.Length - 1
