@@ -321,7 +321,7 @@ Public Class main
             If RadioButtonOct.Checked Then getOsnovanieRavno = 8
             If RadioButtonHex.Checked Then getOsnovanieRavno = 16
         Else
-            getOsnovanieRavno = Val(NUpDDano.Value)
+            getOsnovanieRavno = NUpDDano.Value
         End If
     End Function
 
@@ -587,7 +587,7 @@ Public Class main
             If showinlist = "all" Or showinlist = "hex" Then AddToList(OsnName, Chislo, CheName, result, resultDrobi)
         End If
         If CheckBoxProisvol.Checked And (comp = "random" Or comp = "all") Then
-            osnovanie = Val(NUpDNaiti.Value)
+            osnovanie = NUpDNaiti.Value
             result = Perevod(ChisloPer, osnovanie)
             resultDrobi = PerevodDrobi(ChisloPerDrobi, osnovanie, Tochnost - 1)
             CheName = Convert.ToString(osnovanie)
@@ -607,7 +607,7 @@ Public Class main
         ' AddToList does not append a stale fraction.
         result = KanonicVid(Chislo, osnovanie)
         resultDrobi = ""
-        CheName = Convert.ToString(10)
+        CheName = "10"
             OsnName = Convert.ToString(osnovanie)
         If showinlist = "yes" Then AddToList(OsnName, Chislo, CheName, result, resultDrobi) 'выведение ответов в форму
     End Sub
@@ -722,7 +722,7 @@ Public Class main
         ' "00000101". No padding is added when more than N bits are needed.
         Dim pryamoi_kod As String = Perevod(Math.Abs(chislo), 2) 'прямой код числа
         temp = ""
-        For i = 1 To N - Len(pryamoi_kod.ToString)
+        For i = 1 To N - Len(pryamoi_kod)
             temp = temp & "0"
         Next
         temp = temp + pryamoi_kod

@@ -229,7 +229,7 @@ Public Class reshenie
             ' Len(c.ToString)) is the column where the unpadded remainder starts; the circle and
             ' the letter below are placed on those digits.
             g.DrawEllipse(myPenR, x + (i - Len(c.ToString)) * f.Width - 2, y + 2 * d.Height + 2, f2.Width + 5, d.Height - 7)
-            If c > 9 Then g.DrawString(main.Cifra(c).ToString, myFont1, myBrush(4), x + (i - Len(c.ToString)) * f.Width - 2, y + 2 * d.Height + 20)
+            If c > 9 Then g.DrawString(main.Cifra(c), myFont1, myBrush(4), x + (i - Len(c.ToString)) * f.Width - 2, y + 2 * d.Height + 20)
             xtr_end1 = (x + (i - Len(c.ToString)) * f.Width - 2)
             ytr_end2 = y + 2 * d.Height + 2 + 50
             ' The quotient becomes the next dividend; each step shifts right past the divisor and
@@ -248,7 +248,7 @@ Public Class reshenie
             g.DrawLine(myPenB, xtr_end1 + 30, ytr_end2, xtr_end1 + 50, ytr_end2 - 40)
         End If
         g.DrawString(a.ToString, myFont1, myBrush(1), x, y)
-        If a > 9 Then g.DrawString(main.Cifra(a).ToString, myFont1, myBrush(4), x + 20, y + d.Height - 10)
+        If a > 9 Then g.DrawString(main.Cifra(a), myFont1, myBrush(4), x + 20, y + d.Height - 10)
     End Sub
     Private Sub Reshenie2(ByVal st1 As String, ByVal st2 As String, ByRef x As Integer, ByRef y As Integer)
         Dim a As Double = 0
@@ -331,7 +331,7 @@ Public Class reshenie
             Next
             d = g.MeasureString(c.ToString, myFont1)
             g.DrawEllipse(myPenR, x - (Len(c.ToString) \ 2) * f3.Width - 4, y + 2 * f.Height, d.Width + 7, d.Height)
-            If c > 9 Then g.DrawString(main.Cifra(CInt(c)).ToString, myFont1, myBrush(4), x - 3 * f3.Width, y + 2 * f.Height + 10)
+            If c > 9 Then g.DrawString(main.Cifra(CInt(c)), myFont1, myBrush(4), x - 3 * f3.Width, y + 2 * f.Height + 10)
             y = CInt(y + 2 * f.Height)
             shag = shag + 1
             ' Stops after main.Tochnost digits or once the fraction is exactly zero.
