@@ -665,7 +665,7 @@ Public Class main
                 GroupBoxBytes.Enabled = True
                 chislo = Val(TextBox1.Text)
                 If CheckBoxOtricatelnoe.Checked Then chislo = -chislo
-                If chislo >= 0 And chislo <= 255 Then 'RadioButton1byte
+                If chislo >= 0 And chislo <= Byte.MaxValue Then 'RadioButton1byte
                     RadioButton1byte.Enabled = True
                     ' Changing Checked raises CheckBoxOtricatelnoe_CheckedChanged, which rewrites
                     ' TextBox2. The assignment after it runs last.
@@ -674,7 +674,7 @@ Public Class main
                     RadioButton4byte.Enabled = True
                     TextBox2.Text = PredstavlenieDecChislaVMemory(chislo, 8)
                 End If
-                If chislo < 0 And chislo >= -32768 Or chislo > 255 And chislo <= 32767 Then 'radiobutton 2byte
+                If chislo < 0 And chislo >= Short.MinValue Or chislo > Byte.MaxValue And chislo <= Short.MaxValue Then 'radiobutton 2byte
                     GroupBoxBytes.Enabled = True
                     RadioButton1byte.Enabled = False
                     RadioButton1byte.Checked = False
@@ -684,7 +684,7 @@ Public Class main
                     RadioButton4byte.Enabled = True
                     TextBox2.Text = PredstavlenieDecChislaVMemory(chislo, 16)
                 End If
-                If chislo < -32768 And chislo >= -2147483648 Or chislo > 32767 And chislo <= 2147483647 Then 'radiobutton 4byte
+                If chislo < Short.MinValue And chislo >= Integer.MinValue Or chislo > Short.MaxValue And chislo <= Integer.MaxValue Then 'radiobutton 4byte
                     GroupBoxBytes.Enabled = True
                     RadioButton1byte.Enabled = False
                     RadioButton1byte.Checked = False
@@ -694,7 +694,7 @@ Public Class main
                     RadioButton4byte.Checked = True
                     TextBox2.Text = PredstavlenieDecChislaVMemory(chislo, 32)
                 End If
-                If chislo < -2147483648 Or chislo > 2147483647 Then 'overage
+                If chislo < Integer.MinValue Or chislo > Integer.MaxValue Then 'overage
                     GroupBoxBytes.Enabled = True
                     RadioButton1byte.Enabled = False
                     RadioButton1byte.Checked = False
