@@ -169,12 +169,12 @@ Public Class reshenie
         Dim f2 As SizeF
         Dim xtr1 As Integer = 10
         Dim ytr1 As Integer
-        Dim shag As Integer
+        Dim xstart As Integer
         Dim xtr_end1 As Integer
         Dim ytr_end2 As Integer
         a = Val(st1)
         b = Val(st2)
-        shag = x
+        xstart = x
         ytr1 = y + 100
         g.DrawLine(myPenB, x, y + 100, x, y + 70)
         g.DrawLine(myPenB, x, y + 70, x - 10, y + 90)
@@ -242,8 +242,8 @@ Public Class reshenie
         ' Arrow from the last remainder back to the start, where the arrowhead points up. For 13
         ' to base 2 the remainders 1, 0, 1 and final quotient 1 read upward as 1101.
         ' With no division step (x never moved) there is no remainder to draw it from.
-        If x <> shag Then
-            g.DrawLine(myPenB, xtr_end1, ytr_end2, shag, ytr1)
+        If x <> xstart Then
+            g.DrawLine(myPenB, xtr_end1, ytr_end2, xstart, ytr1)
             g.DrawLine(myPenB, xtr_end1, ytr_end2, xtr_end1 + 30, ytr_end2)
             g.DrawLine(myPenB, xtr_end1 + 30, ytr_end2, xtr_end1 + 50, ytr_end2 - 40)
         End If
