@@ -125,7 +125,7 @@ Public Class ConverterTests
         form.Button1.PerformClick()
         Assert.Equal({"1011.1[2]  = 11.5(10)", "1011.1[2]  = 13.4(8)", "1011.1[2]  = B.8(16)"}, Items(form))
 
-        ' A value that Double writes with an exponent (6.103515625E-05) is still split at its point.
+        ' A value that Double.ToString writes with an exponent (6.103515625E-05) comes out in fixed-point.
         form.NUpDTochnost.Value = 5
         form.TextBox1.Text = "0.00000000000001"
         form.Button1.PerformClick()
